@@ -73,6 +73,8 @@ Public Class Form1
         End If
     End Sub
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' Mono raises Load again when a change of ShowInTaskbar recreates the window: the bar is read once.
+        RemoveHandler Me.Load, AddressOf Form1_Load
         If My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.SpecialDirectories.ProgramFiles & "\Drametra") = False Then
             My.Computer.FileSystem.CreateDirectory(baseDir)
         End If
@@ -106,7 +108,8 @@ Public Class Form1
         Next
 
         ToolStripMenuItem1.Checked = My.Settings.showintaskbar
-        Me.ShowInTaskbar = My.Settings.showintaskbar
+        ' Under Mono a change of ShowInTaskbar inside Load leaves a dead window, so it is made after Load.
+        Me.BeginInvoke(New MethodInvoker(Sub() Me.ShowInTaskbar = My.Settings.showintaskbar))
     End Sub
 
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -118,7 +121,7 @@ Public Class Form1
         ' nothing else.
         For Each item As processBUtton In FlowLayoutPanel1.Controls
             ' Load reads each line back as a file path, so each button's Tag must be its path.
-            My.Computer.FileSystem.WriteAllText(baseDir & "\Pwnbar\btns", item.Tag & vbNewLine, True)
+            My.Computer.FileSystem.WriteAllText(baseDir & "\Pwnbar\btns", item.Tag & vbLf, True)
         Next
     End Sub
 
