@@ -4,7 +4,7 @@ Public Class Form1
         FlowLayoutPanel1.Controls.Remove(procbutton)
     End Sub
 
-    Private Sub KryptonButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' The button text is the pin state; changing either caption breaks this toggle.
         If Button2.Text = "Pin Down" Then
             Me.TopMost = True
@@ -15,7 +15,7 @@ Public Class Form1
         End If
     End Sub
 
-    Private Sub KryptonButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim FilePickerDLG As New OpenFileDialog
 
         With FilePickerDLG
