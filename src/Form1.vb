@@ -32,8 +32,7 @@ Public Class Form1
     End Sub
 
     Public Sub ShowFileName(ByVal file As String)
-        Dim filename As String = System.IO.Path.GetFileName(file)
-        TextExtra = filename
+        TextExtra = System.IO.Path.GetFileName(file)
     End Sub
 
     Public Sub ClearFileName()
