@@ -84,8 +84,8 @@ Public Class Form1
 
         If My.Computer.FileSystem.FileExists(baseDir & "\Pwnbar\btns") = False Then
             ' An empty file is created so LoadFile has something to read on first run.
-            Dim sr As System.IO.StreamWriter = System.IO.File.CreateText(baseDir & "\Pwnbar\btns")
-            sr.Close()
+            Dim sw As System.IO.StreamWriter = System.IO.File.CreateText(baseDir & "\Pwnbar\btns")
+            sw.Close()
         End If
 
         Dim reader As New RichTextBox()
